@@ -2,6 +2,7 @@ Public Class FrmStartButton
 
     Private Sub FrmStartButton_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Timer1.Start()
+        Timer2.Start()
         Me.TopMost = True
     End Sub
 
