@@ -4,6 +4,8 @@ Imports System.IO
 Public Class CharmProgramTests
     Inherits FormsTest
 
+    ' The panel is made, and with it the display opened, before the environment is changed.
+    Private ReadOnly panel As Form1 = My.Forms.Form1
     Private ReadOnly stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs"))
     Private ReadOnly log As String = Path.GetTempFileName()
     Private ReadOnly folder As String = Environment.CurrentDirectory
@@ -23,7 +25,7 @@ Public Class CharmProgramTests
     End Sub
 
     Private Sub Click(charm As Integer)
-        Raise(My.Forms.Form1.Controls("PictureBox" & charm), "Click")
+        Raise(panel.Controls("PictureBox" & charm), "Click")
     End Sub
 
     <Theory>

@@ -6,7 +6,7 @@ Public Class StartButtonTests
     <Fact>
     Public Sub ProgramStartsWithTheStartButtonAndItsTrayMenu()
         Dim main As FrmStartButton = Nothing
-        Dim shown, onTop As Boolean
+        Dim shown, onTop, iconShown As Boolean
         Dim look As New Timer With {.Interval = 300}
         AddHandler look.Tick,
             Sub(sender, e)
@@ -14,6 +14,7 @@ Public Class StartButtonTests
                 main = Application.OpenForms.OfType(Of FrmStartButton)().Single()
                 shown = main.Visible
                 onTop = main.TopMost
+                iconShown = main.NotifyIcon1.Visible
                 main.Close()
             End Sub
         look.Start()
@@ -21,6 +22,7 @@ Public Class StartButtonTests
 
         Assert.True(shown)
         Assert.True(onTop)
+        Assert.True(iconShown)
         Assert.Equal(FormBorderStyle.None, main.FormBorderStyle)
         Assert.Equal({"About", "Exit"}, From item As ToolStripItem In main.NotifyIcon1.ContextMenuStrip.Items Select item.Text)
     End Sub
@@ -51,9 +53,6 @@ Public Class StartButtonTests
     <Fact>
     Public Sub ExitMenuItemHidesTheTrayIconAndEndsTheProgram()
         ' Exit ends the process it runs in, so ExitChild clicks it in a process of its own.
-        ' This process opens its display first: an X server left with no client resets, and would
-        ' refuse the next test's connection meanwhile.
-        Application.DoEvents()
         Dim child As New ProcessStartInfo("mono", """" & New Uri(GetType(ExitChild).Assembly.CodeBase).LocalPath & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True}
         Using running As Process = Process.Start(child)
