@@ -18,6 +18,7 @@ Public Class CharmProgramTests
     End Sub
 
     Public Overrides Sub Dispose()
+        Environment.SetEnvironmentVariable("STUBS_LOG", Nothing)
         Environment.SetEnvironmentVariable("PATH", searchPath)
         Environment.CurrentDirectory = folder
         File.Delete(log)
