@@ -32,12 +32,12 @@ Public Class Form1
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         'opens a prog called start menu. this may or may not be obvious
         Try
-            ' The relative path resolves against the current directory, and any failure to start
-            ' is swallowed silently.
+            ' The relative path resolves against the current directory; a failure to start is
+            ' shown in a message.
             System.Diagnostics.Process.Start("Resource Files\startmenu.exe")
         Catch ex As Exception
             '^this also could be used to open anything (could open a notepad menu when clicking a text icon, you know what i meen)
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
